@@ -1,0 +1,86 @@
+Partial Public Class frmAbout
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picIcon As System.Windows.Forms.PictureBox
+    Friend WithEvents lblProgramName As System.Windows.Forms.Label
+    Friend WithEvents lblLicense As System.Windows.Forms.Label
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+
+    'Form overrides dispose to clean up the component list.
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.picIcon = New System.Windows.Forms.PictureBox
+        Me.lblProgramName = New System.Windows.Forms.Label
+        Me.lblLicense = New System.Windows.Forms.Label
+        Me.btnOK = New System.Windows.Forms.Button
+        CType(Me.picIcon, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'picIcon
+        '
+        Me.picIcon.Location = New System.Drawing.Point(16, 16)
+        Me.picIcon.Name = "picIcon"
+        Me.picIcon.Size = New System.Drawing.Size(32, 32)
+        Me.picIcon.TabIndex = 0
+        Me.picIcon.TabStop = False
+        '
+        'lblProgramName
+        '
+        Me.lblProgramName.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.lblProgramName.Location = New System.Drawing.Point(64, 16)
+        Me.lblProgramName.Name = "lblProgramName"
+        Me.lblProgramName.Size = New System.Drawing.Size(208, 24)
+        Me.lblProgramName.TabIndex = 1
+        '
+        'lblLicense
+        '
+        Me.lblLicense.Location = New System.Drawing.Point(64, 48)
+        Me.lblLicense.Name = "lblLicense"
+        Me.lblLicense.Size = New System.Drawing.Size(208, 24)
+        Me.lblLicense.TabIndex = 2
+        Me.lblLicense.Text = "Unlicensed copy"
+        '
+        'btnOK
+        '
+        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnOK.Location = New System.Drawing.Point(104, 80)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(80, 24)
+        Me.btnOK.TabIndex = 0
+        Me.btnOK.Text = "OK"
+        '
+        'frmAbout
+        '
+        Me.AcceptButton = Me.btnOK
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.ClientSize = New System.Drawing.Size(288, 118)
+        Me.Controls.Add(Me.btnOK)
+        Me.Controls.Add(Me.lblLicense)
+        Me.Controls.Add(Me.lblProgramName)
+        Me.Controls.Add(Me.picIcon)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmAbout"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        CType(Me.picIcon, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class

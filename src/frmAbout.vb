@@ -1,0 +1,32 @@
+Partial Public Class frmAbout
+    Inherits System.Windows.Forms.Form
+
+    Public ProgramName As String
+    Public IconStream As System.IO.Stream
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+    End Sub
+
+    Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        Me.Text = "About " & ProgramName
+        lblProgramName.Text = ProgramName
+        If Not IconStream Is Nothing Then
+            Me.Icon = New Icon(IconStream)
+            picIcon.Image = Me.Icon.ToBitmap
+        End If
+
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+
+        Me.Close()
+
+    End Sub
+
+End Class
