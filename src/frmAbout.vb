@@ -16,10 +16,8 @@ Partial Public Class frmAbout
 
         Me.Text = "About " & ProgramName
         lblProgramName.Text = ProgramName
-        If Not IconStream Is Nothing Then
-            Me.Icon = New Icon(IconStream)
-            picIcon.Image = Me.Icon.ToBitmap
-        End If
+        Me.Icon = New Icon(IconStream)
+        picIcon.Image = Me.Icon.ToBitmap
 
     End Sub
 
