@@ -146,7 +146,7 @@ Partial Public Class frmMain
             End If
 
             'Header
-            xmlRoot = xmlDoc.CreateNode(XmlNodeType.Element, "kml", Nothing)
+            xmlRoot = xmlDoc.CreateNode(XmlNodeType.Element, "kml", "http://earth.google.com/kml/2.0")
             xmlDoc.AppendChild(xmlRoot)
             CreateAttribute(xmlDoc, xmlRoot, "xmlns", "http://earth.google.com/kml/2.0")
 
@@ -259,14 +259,14 @@ Partial Public Class frmMain
 
     Private Function CreateNode(ByRef doc As XmlDocument, ByRef node As XmlNode, ByVal strName As String) As XmlNode
         Dim xmlNewNode As XmlNode
-        xmlNewNode = doc.CreateNode(XmlNodeType.Element, strName, Nothing)
+        xmlNewNode = doc.CreateNode(XmlNodeType.Element, strName, node.NamespaceURI)
         node.AppendChild(xmlNewNode)
         Return xmlNewNode
     End Function
 
     Private Function CreateElement(ByRef doc As XmlDocument, ByRef node As XmlNode, ByVal strName As String, ByVal strValue As String) As XmlNode
         Dim xmlNewNode As XmlNode
-        xmlNewNode = doc.CreateNode(XmlNodeType.Element, strName, Nothing)
+        xmlNewNode = doc.CreateNode(XmlNodeType.Element, strName, node.NamespaceURI)
         xmlNewNode.InnerText = strValue
         node.AppendChild(xmlNewNode)
         Return xmlNewNode
