@@ -142,7 +142,7 @@ Partial Public Class frmMain
                 ' In clamped mode the height box is ignored and every coordinate gets altitude 0.
                 strAltitude = "0"
             Else
-                strAltitude = txtHeight.Text.Trim
+                strAltitude = CDbl(txtHeight.Text.Trim).ToString(CultureInfo.InvariantCulture)
             End If
 
             'Header
@@ -194,20 +194,20 @@ Partial Public Class frmMain
                     For intCount = 1 To intCount2
                         ' The format always keeps one decimal and at most six. For example, 3
                         ' gives "3.0" and 12.5 gives "12.5".
-                        strCoordinates = strCoordinates & dblArc1(1, intCount).ToString("###0.0#####") & "," & dblArc1(2, intCount).ToString("###0.0#####") & "," & strAltitude & " " 'Longitude,latitude,altitude
+                        strCoordinates = strCoordinates & dblArc1(1, intCount).ToString("###0.0#####", CultureInfo.InvariantCulture) & "," & dblArc1(2, intCount).ToString("###0.0#####", CultureInfo.InvariantCulture) & "," & strAltitude & " " 'Longitude,latitude,altitude
                     Next intCount
                     ' A LinearRing must end on its first point, so the first coordinate is
                     ' repeated to close it.
-                    strCoordinates = strCoordinates & dblArc1(1, 1).ToString("###0.0#####") & "," & dblArc1(2, 1).ToString("###0.0#####") & "," & strAltitude & " " 'Repeat FROM/TO
+                    strCoordinates = strCoordinates & dblArc1(1, 1).ToString("###0.0#####", CultureInfo.InvariantCulture) & "," & dblArc1(2, 1).ToString("###0.0#####", CultureInfo.InvariantCulture) & "," & strAltitude & " " 'Repeat FROM/TO
                 Else
                     intCount2 = UBound(dblArc2, 2)
                     If intCount2 = 0 Then
                         Exit For
                     End If
                     For intCount = 1 To intCount2
-                        strCoordinates = strCoordinates & dblArc2(1, intCount).ToString("###0.0#####") & "," & dblArc2(2, intCount).ToString("###0.0#####") & "," & strAltitude & " " 'Longitude,latitude,altitude
+                        strCoordinates = strCoordinates & dblArc2(1, intCount).ToString("###0.0#####", CultureInfo.InvariantCulture) & "," & dblArc2(2, intCount).ToString("###0.0#####", CultureInfo.InvariantCulture) & "," & strAltitude & " " 'Longitude,latitude,altitude
                     Next intCount
-                    strCoordinates = strCoordinates & dblArc2(1, 1).ToString("###0.0#####") & "," & dblArc2(2, 1).ToString("###0.0#####") & "," & strAltitude & " " 'Repeat FROM/TO
+                    strCoordinates = strCoordinates & dblArc2(1, 1).ToString("###0.0#####", CultureInfo.InvariantCulture) & "," & dblArc2(2, 1).ToString("###0.0#####", CultureInfo.InvariantCulture) & "," & strAltitude & " " 'Repeat FROM/TO
                 End If
                 strCoordinates = strCoordinates.TrimEnd()
                 xmlDoc4 = CreateNode(xmlDoc, xmlDoc2, "Polygon")
@@ -320,6 +320,10 @@ Partial Public Class frmMain
         ' writing a polygon.
         ReDim dblArc1(2, 0)
         ReDim dblArc2(2, 0)
+        ' The ring is closed, so the point before the first one is the last one, at angle 0: due
+        ' north of the centre.
+        dblLon1 = dblX
+        dblLat1 = dblY + sngRadius
         For intPoint = intPoints To 1 Step -1
 
             ' Points run from the highest angle down to 0. Because latitude uses cos and longitude

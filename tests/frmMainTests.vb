@@ -64,31 +64,54 @@ Public Class frmMainTests
             Assert.Equal("7F0000FF", xmlPlacemark("Style")("PolyStyle")("color").InnerText)
             Assert.Equal("0", xmlPlacemark("Style")("PolyStyle")("fill").InnerText)
 
-            Dim xmlPolygons As XmlNodeList = xmlDoc.GetElementsByTagName("Polygon")
-            Assert.Equal(2, xmlPolygons.Count)
+            Dim xmlPolygons As XmlNodeList = AssertDatelineRings(xmlDoc, "250")
             For Each xmlPolygon As XmlNode In xmlPolygons
                 Assert.Equal("absolute", xmlPolygon("altitudeMode").InnerText)
                 Assert.Equal("0", xmlPolygon("tessellate").InnerText)
                 Assert.Equal("1", xmlPolygon("extrude").InnerText)
-                Dim strPoints() As String = xmlPolygon("outerBoundaryIs")("LinearRing")("coordinates").InnerText.Split(" "c)
-                Assert.True(strPoints.Length > 4)
-                Assert.Equal(strPoints(0), strPoints(strPoints.Length - 1))
-                ' Each ring keeps its own edge along the date line: two points at longitude 180.
-                Assert.Equal(2, strPoints.Skip(1).Count(Function(strPoint) Math.Abs(CDbl(strPoint.Split(","c)(0))) = 180))
-                For Each strPoint As String In strPoints
-                    Dim strParts() As String = strPoint.Split(","c)
-                    Assert.InRange(CDbl(strParts(0)), -180.0, 180.0)
-                    Assert.Equal("250", strParts(2))
-                Next
             Next
             ' The first ring stays east of the date line, the wrapped one lies west of it.
             Assert.StartsWith("179.", xmlPolygons(0).LastChild.InnerText)
             Assert.StartsWith("-1", xmlPolygons(1).LastChild.InnerText)
+
+            ' The first point of this ring lies past the date line, and the user's numbers have a
+            ' decimal comma: the KML still holds plain points with decimal points.
+            Dim ciCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Try
+                Ctl(frm, "txtLongitude").Text = "-179,99"
+                Ctl(frm, "txtHeight").Text = "12,5"
+                CallPrivate(frm, "CreateCircle", strFile)
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = ciCulture
+            End Try
+            xmlDoc.Load(strFile)
+            AssertDatelineRings(xmlDoc, "12.5")
         Finally
             frm.Close()
             System.IO.File.Delete(strFile)
         End Try
     End Sub
+
+    ' Two closed rings, each with its own edge along the date line, and every point within a
+    ' degree of it, as longitude,latitude,altitude.
+    Private Shared Function AssertDatelineRings(ByVal xmlDoc As XmlDocument, ByVal strAltitude As String) As XmlNodeList
+        Dim xmlPolygons As XmlNodeList = xmlDoc.GetElementsByTagName("Polygon")
+        Assert.Equal(2, xmlPolygons.Count)
+        For Each xmlPolygon As XmlNode In xmlPolygons
+            Dim strPoints() As String = xmlPolygon("outerBoundaryIs")("LinearRing")("coordinates").InnerText.Split(" "c)
+            Assert.True(strPoints.Length > 4)
+            Assert.Equal(strPoints(0), strPoints(strPoints.Length - 1))
+            Assert.Equal(2, strPoints.Skip(1).Count(Function(strPoint) Math.Abs(CDbl(strPoint.Split(","c)(0))) = 180))
+            For Each strPoint As String In strPoints
+                Dim strParts() As String = strPoint.Split(","c)
+                Assert.Equal(3, strParts.Length)
+                Assert.InRange(Math.Abs(CDbl(strParts(0))), 179.0, 180.0)
+                Assert.Equal(strAltitude, strParts(2))
+            Next
+        Next
+        Return xmlPolygons
+    End Function
 
     <Fact()> _
     Public Sub FillStyleAndAltitudeMode_ShowAndHidePanels()
