@@ -123,6 +123,10 @@ Partial Public Class frmMain
             Else
                 strMessage = strMessage & "Invalid radius." & vbCr & vbLf
             End If
+            '
+            If cboAltitudeMode.SelectedIndex <> 0 And Not IsNumeric(txtHeight.Text) Then
+                strMessage = strMessage & "Invalid height." & vbCr & vbLf
+            End If
 
             ' All validation messages are gathered first, so the user sees every problem at once
             ' before any KML is built.
@@ -402,8 +406,8 @@ Partial Public Class frmMain
         intNext = UBound(m_strFile) + 1
         ReDim Preserve m_strFile(intNext)
         ' Each temporary file is recorded in m_strFile so that closing the form deletes it. The
-        ' name is built from the day and time down to the second.
-        m_strFile(intNext) = m_strStartDir & CStr(Now.ToString("ddHHmmss")) & ".kml"
+        ' name is built from the date and time down to the millisecond.
+        m_strFile(intNext) = m_strStartDir & CStr(Now.ToString("yyyyMMddHHmmssfff")) & ".kml"
         doc.Save(m_strFile(intNext))
         Dim psi As New ProcessStartInfo(m_strFile(intNext))
         psi.UseShellExecute = True
