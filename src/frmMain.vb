@@ -75,14 +75,14 @@ Partial Public Class frmMain
         Dim intCount As Integer, intCount1 As Integer, intCount2 As Integer
         Dim xmlDoc As System.Xml.XmlDocument
         Dim xmlRoot As System.Xml.XmlNode
-        Dim xmlDoc1 As System.Xml.XmlNode
-        Dim xmlDoc2 As System.Xml.XmlNode
-        Dim xmlDoc3 As System.Xml.XmlNode
-        Dim xmlDoc4 As System.Xml.XmlNode
-        Dim xmlDoc5 As System.Xml.XmlNode
-        Dim xmlDoc6 As System.Xml.XmlNode
-        Dim xmlDoc7 As System.Xml.XmlNode
-        Dim xmlDoc8 As System.Xml.XmlNode
+        Dim xmlPlacemark As System.Xml.XmlNode
+        Dim xmlMultiGeometry As System.Xml.XmlNode
+        Dim xmlLineStyle As System.Xml.XmlNode
+        Dim xmlPolygon As System.Xml.XmlNode
+        Dim xmlLinearRing As System.Xml.XmlNode
+        Dim xmlOuterBoundary As System.Xml.XmlNode
+        Dim xmlStyle As System.Xml.XmlNode
+        Dim xmlPolyStyle As System.Xml.XmlNode
         Dim strPlacemarkName As String, strPlacemarkDescription As String
         Dim strLineColor As String, strFillColor As String
         Dim strAltitude As String, strMessage As String
@@ -158,25 +158,25 @@ Partial Public Class frmMain
             dblY = CDbl(txtLatitude.Text)
 
             'Create circle polygon
-            xmlDoc1 = CreateNode(xmlDoc, xmlRoot, "Placemark")
-            CreateElement(xmlDoc, xmlDoc1, "name", strPlacemarkName)
+            xmlPlacemark = CreateNode(xmlDoc, xmlRoot, "Placemark")
+            CreateElement(xmlDoc, xmlPlacemark, "name", strPlacemarkName)
             If strPlacemarkDescription <> "" Then
-                CreateElement(xmlDoc, xmlDoc1, "description", strPlacemarkDescription)
+                CreateElement(xmlDoc, xmlPlacemark, "description", strPlacemarkDescription)
             End If
-            CreateElement(xmlDoc, xmlDoc1, "visibility", "1")
-            xmlDoc7 = CreateNode(xmlDoc, xmlDoc1, "Style")
-            xmlDoc3 = CreateNode(xmlDoc, xmlDoc7, "LineStyle")
-            CreateElement(xmlDoc, xmlDoc3, "color", strLineColor)
-            CreateElement(xmlDoc, xmlDoc3, "width", "1")
-            xmlDoc8 = CreateNode(xmlDoc, xmlDoc7, "PolyStyle")
-            CreateElement(xmlDoc, xmlDoc8, "color", strFillColor)
+            CreateElement(xmlDoc, xmlPlacemark, "visibility", "1")
+            xmlStyle = CreateNode(xmlDoc, xmlPlacemark, "Style")
+            xmlLineStyle = CreateNode(xmlDoc, xmlStyle, "LineStyle")
+            CreateElement(xmlDoc, xmlLineStyle, "color", strLineColor)
+            CreateElement(xmlDoc, xmlLineStyle, "width", "1")
+            xmlPolyStyle = CreateNode(xmlDoc, xmlStyle, "PolyStyle")
+            CreateElement(xmlDoc, xmlPolyStyle, "color", strFillColor)
             ' Index 0 is "Filled", as added in frmMain_Load.
             If cboStyle.SelectedIndex = 0 Then
-                CreateElement(xmlDoc, xmlDoc8, "fill", "1")
+                CreateElement(xmlDoc, xmlPolyStyle, "fill", "1")
             Else
-                CreateElement(xmlDoc, xmlDoc8, "fill", "0")
+                CreateElement(xmlDoc, xmlPolyStyle, "fill", "0")
             End If
-            xmlDoc2 = CreateNode(xmlDoc, xmlDoc1, "MultiGeometry")
+            xmlMultiGeometry = CreateNode(xmlDoc, xmlPlacemark, "MultiGeometry")
 
             ' Roughly 111321 metres per degree at the equator. For example, 1000 m gives about
             ' 0.00898 degrees.
@@ -214,7 +214,7 @@ Partial Public Class frmMain
                     strCoordinates = strCoordinates & dblArc2(1, 1).ToString("###0.0#####", CultureInfo.InvariantCulture) & "," & dblArc2(2, 1).ToString("###0.0#####", CultureInfo.InvariantCulture) & "," & strAltitude & " " 'Repeat FROM/TO
                 End If
                 strCoordinates = strCoordinates.TrimEnd()
-                xmlDoc4 = CreateNode(xmlDoc, xmlDoc2, "Polygon")
+                xmlPolygon = CreateNode(xmlDoc, xmlMultiGeometry, "Polygon")
 
                 'Altitude
                 Select Case cboAltitudeMode.SelectedIndex
@@ -222,28 +222,28 @@ Partial Public Class frmMain
                     ' combo items changes which KML mode is written.
                     Case 0
                         'Clamped to ground
-                        CreateElement(xmlDoc, xmlDoc4, "altitudeMode", "clampedToGround")
-                        CreateElement(xmlDoc, xmlDoc4, "tessellate", "1")
+                        CreateElement(xmlDoc, xmlPolygon, "altitudeMode", "clampedToGround")
+                        CreateElement(xmlDoc, xmlPolygon, "tessellate", "1")
                     Case 1
                         'Relative to ground
-                        CreateElement(xmlDoc, xmlDoc4, "altitudeMode", "relativeToGround")
-                        CreateElement(xmlDoc, xmlDoc4, "tessellate", "1")
+                        CreateElement(xmlDoc, xmlPolygon, "altitudeMode", "relativeToGround")
+                        CreateElement(xmlDoc, xmlPolygon, "tessellate", "1")
                     Case 2
                         'Absolute
-                        CreateElement(xmlDoc, xmlDoc4, "altitudeMode", "absolute")
-                        CreateElement(xmlDoc, xmlDoc4, "tessellate", "0")
+                        CreateElement(xmlDoc, xmlPolygon, "altitudeMode", "absolute")
+                        CreateElement(xmlDoc, xmlPolygon, "tessellate", "0")
                 End Select
 
                 'Extrude to surface
                 If chkExtrude.Checked = True Then
-                    CreateElement(xmlDoc, xmlDoc4, "extrude", "1")
+                    CreateElement(xmlDoc, xmlPolygon, "extrude", "1")
                 Else
-                    CreateElement(xmlDoc, xmlDoc4, "extrude", "0")
+                    CreateElement(xmlDoc, xmlPolygon, "extrude", "0")
                 End If
 
-                xmlDoc6 = CreateNode(xmlDoc, xmlDoc4, "outerBoundaryIs")
-                xmlDoc5 = CreateNode(xmlDoc, xmlDoc6, "LinearRing")
-                CreateElement(xmlDoc, xmlDoc5, "coordinates", strCoordinates) 'Longitude,latitude,altitude
+                xmlOuterBoundary = CreateNode(xmlDoc, xmlPolygon, "outerBoundaryIs")
+                xmlLinearRing = CreateNode(xmlDoc, xmlOuterBoundary, "LinearRing")
+                CreateElement(xmlDoc, xmlLinearRing, "coordinates", strCoordinates) 'Longitude,latitude,altitude
             Next intCount1
 
             ' An empty path means the document goes to a temporary file that is opened in the
