@@ -407,7 +407,7 @@ Partial Public Class frmMain
         ReDim Preserve m_strFile(intNext)
         ' Each temporary file is recorded in m_strFile so that closing the form deletes it. The
         ' name is built from the date and time down to the millisecond.
-        m_strFile(intNext) = m_strStartDir & CStr(Now.ToString("yyyyMMddHHmmssfff")) & ".kml"
+        m_strFile(intNext) = m_strStartDir & Now.ToString("yyyyMMddHHmmssfff") & ".kml"
         doc.Save(m_strFile(intNext))
         Dim psi As New ProcessStartInfo(m_strFile(intNext))
         psi.UseShellExecute = True
