@@ -9,7 +9,7 @@ Partial Public Class frmMain
     Friend WithEvents btnFillColor As System.Windows.Forms.Button
     Friend WithEvents txtLineColor As System.Windows.Forms.TextBox
     Friend WithEvents btnLineColor As System.Windows.Forms.Button
-    Friend WithEvents lblSymbolColorMin As System.Windows.Forms.Label
+    Friend WithEvents lblLineColor As System.Windows.Forms.Label
     Friend WithEvents txtRadius As System.Windows.Forms.TextBox
     Friend WithEvents Label34 As System.Windows.Forms.Label
     Friend WithEvents Label35 As System.Windows.Forms.Label
@@ -69,7 +69,7 @@ Partial Public Class frmMain
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmMain))
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.btnLineColor = New System.Windows.Forms.Button
-        Me.lblSymbolColorMin = New System.Windows.Forms.Label
+        Me.lblLineColor = New System.Windows.Forms.Label
         Me.nudOpacity = New System.Windows.Forms.NumericUpDown
         Me.Label11 = New System.Windows.Forms.Label
         Me.Label32 = New System.Windows.Forms.Label
@@ -127,7 +127,7 @@ Partial Public Class frmMain
         'GroupBox1
         '
         Me.GroupBox1.Controls.Add(Me.btnLineColor)
-        Me.GroupBox1.Controls.Add(Me.lblSymbolColorMin)
+        Me.GroupBox1.Controls.Add(Me.lblLineColor)
         Me.GroupBox1.Controls.Add(Me.nudOpacity)
         Me.GroupBox1.Controls.Add(Me.Label11)
         Me.GroupBox1.Controls.Add(Me.Label32)
@@ -153,13 +153,13 @@ Partial Public Class frmMain
         Me.btnLineColor.TabIndex = 2
         Me.btnLineColor.Text = "..."
         '
-        'lblSymbolColorMin
+        'lblLineColor
         '
-        Me.lblSymbolColorMin.Location = New System.Drawing.Point(16, 59)
-        Me.lblSymbolColorMin.Name = "lblSymbolColorMin"
-        Me.lblSymbolColorMin.Size = New System.Drawing.Size(88, 24)
-        Me.lblSymbolColorMin.TabIndex = 12
-        Me.lblSymbolColorMin.Text = "Line color"
+        Me.lblLineColor.Location = New System.Drawing.Point(16, 59)
+        Me.lblLineColor.Name = "lblLineColor"
+        Me.lblLineColor.Size = New System.Drawing.Size(88, 24)
+        Me.lblLineColor.TabIndex = 12
+        Me.lblLineColor.Text = "Line color"
         '
         'nudOpacity
         '
